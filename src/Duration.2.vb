@@ -1,0 +1,4 @@
+Partial Public Class Duration
+    Inherits System.Windows.Forms.Form
+
+End Class

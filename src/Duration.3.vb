@@ -1,0 +1,3 @@
+Partial Public Class Duration : Inherits System.Windows.Forms.Form
+
+End Class

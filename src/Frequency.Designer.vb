@@ -1,0 +1,55 @@
+Partial Class Frequency
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt_tb8 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb9 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_ERR As System.Windows.Forms.TextBox
+    Friend WithEvents cmd_DefaultAll As System.Windows.Forms.Button
+    Friend WithEvents chk_DefaultAll As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txt_TBfocus As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBLcolor As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL1_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL2_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL3_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL4_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL8_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL7_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL6_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL5_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL9_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_cnt9 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt8 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt7 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt6 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt5 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt4 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt3 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_cnt1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmd1 As System.Windows.Forms.Button
+    Friend WithEvents cmd2 As System.Windows.Forms.Button
+    Friend WithEvents cmd3 As System.Windows.Forms.Button
+    Friend WithEvents cmd4 As System.Windows.Forms.Button
+    Friend WithEvents cmd5 As System.Windows.Forms.Button
+    Friend WithEvents cmd6 As System.Windows.Forms.Button
+    Friend WithEvents cmd7 As System.Windows.Forms.Button
+    Friend WithEvents cmd8 As System.Windows.Forms.Button
+    Friend WithEvents cmd9 As System.Windows.Forms.Button
+    Friend WithEvents lbl_ET As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc1 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc3 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc6 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc5 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc8 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc7 As System.Windows.Forms.Label
+    Friend WithEvents lbl_abc9 As System.Windows.Forms.Label
+    Friend WithEvents txt_PauseColor As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_PreTime As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,676 @@
+Partial Class Interval
+    Inherits System.Windows.Forms.Form
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblCountDown As System.Windows.Forms.Label
+    Friend WithEvents cmdPause As System.Windows.Forms.Button
+    Friend WithEvents cmdStart As System.Windows.Forms.Button
+    Friend WithEvents cmdStop As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_IntCount As System.Windows.Forms.Label
+    Friend WithEvents lbl_BlockCount As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmdReset As System.Windows.Forms.Button
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_tb1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb3 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_tb9 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb8 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb7 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb6 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb5 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb3 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_tb1 As System.Windows.Forms.Label
+    Friend WithEvents InputPanel1 As Microsoft.WindowsCE.Forms.InputPanel
+    Friend WithEvents txt_PauseColor As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents txt_tb4 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_PreTime As System.Windows.Forms.Label
+    Friend WithEvents txt_tb5 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb6 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb7 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb8 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_tb9 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_ERR As System.Windows.Forms.TextBox
+    Friend WithEvents chk_tb9 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb8 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb7 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_tb1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cmd_DefaultAll As System.Windows.Forms.Button
+    Friend WithEvents chk_DefaultAll As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txt_TBfocus As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBLcolor As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL1_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL2_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL3_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL4_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL8_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL7_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL6_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LBL5_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_LBL9_ColorConf As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_ET As System.Windows.Forms.Label
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.txt_tb9 = New System.Windows.Forms.TextBox()
+        Me.txt_tb8 = New System.Windows.Forms.TextBox()
+        Me.txt_tb7 = New System.Windows.Forms.TextBox()
+        Me.txt_tb6 = New System.Windows.Forms.TextBox()
+        Me.txt_tb5 = New System.Windows.Forms.TextBox()
+        Me.txt_tb4 = New System.Windows.Forms.TextBox()
+        Me.txt_tb3 = New System.Windows.Forms.TextBox()
+        Me.txt_tb2 = New System.Windows.Forms.TextBox()
+        Me.txt_tb1 = New System.Windows.Forms.TextBox()
+        Me.lbl_tb9 = New System.Windows.Forms.Label()
+        Me.lbl_tb8 = New System.Windows.Forms.Label()
+        Me.lbl_tb7 = New System.Windows.Forms.Label()
+        Me.lbl_tb6 = New System.Windows.Forms.Label()
+        Me.lbl_tb5 = New System.Windows.Forms.Label()
+        Me.lbl_tb4 = New System.Windows.Forms.Label()
+        Me.lbl_tb3 = New System.Windows.Forms.Label()
+        Me.lbl_tb2 = New System.Windows.Forms.Label()
+        Me.lbl_tb1 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.chk_tb9 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb8 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb7 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb6 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb5 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb4 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb3 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb2 = New System.Windows.Forms.CheckBox()
+        Me.chk_tb1 = New System.Windows.Forms.CheckBox()
+        Me.lblCountDown = New System.Windows.Forms.Label()
+        Me.cmdPause = New System.Windows.Forms.Button()
+        Me.cmdStart = New System.Windows.Forms.Button()
+        Me.cmdStop = New System.Windows.Forms.Button()
+        Me.lbl_IntCount = New System.Windows.Forms.Label()
+        Me.Timer1 = New System.Windows.Forms.Timer()
+        Me.lblTime = New System.Windows.Forms.Label()
+        Me.Timer2 = New System.Windows.Forms.Timer()
+        Me.lbl_BlockCount = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.cmdReset = New System.Windows.Forms.Button()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.InputPanel1 = New Microsoft.WindowsCE.Forms.InputPanel()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.txt_ERR = New System.Windows.Forms.TextBox()
+        Me.cmd_DefaultAll = New System.Windows.Forms.Button()
+        Me.chk_DefaultAll = New System.Windows.Forms.CheckBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txt_TBfocus = New System.Windows.Forms.TextBox()
+        Me.txt_LBLcolor = New System.Windows.Forms.TextBox()
+        Me.txt_LBL1_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL2_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL3_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL4_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL8_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL7_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL6_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL5_ColorConf = New System.Windows.Forms.TextBox()
+        Me.txt_LBL9_ColorConf = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.lbl_ET = New System.Windows.Forms.Label()
+        Me.txt_PauseColor = New System.Windows.Forms.TextBox()
+        Me.lbl_PreTime = New System.Windows.Forms.Label()
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.LightGray
+        Me.Panel1.Controls.Add(Me.txt_tb9)
+        Me.Panel1.Controls.Add(Me.txt_tb8)
+        Me.Panel1.Controls.Add(Me.txt_tb7)
+        Me.Panel1.Controls.Add(Me.txt_tb6)
+        Me.Panel1.Controls.Add(Me.txt_tb5)
+        Me.Panel1.Controls.Add(Me.txt_tb4)
+        Me.Panel1.Controls.Add(Me.txt_tb3)
+        Me.Panel1.Controls.Add(Me.txt_tb2)
+        Me.Panel1.Controls.Add(Me.txt_tb1)
+        Me.Panel1.Controls.Add(Me.lbl_tb9)
+        Me.Panel1.Controls.Add(Me.lbl_tb8)
+        Me.Panel1.Controls.Add(Me.lbl_tb7)
+        Me.Panel1.Controls.Add(Me.lbl_tb6)
+        Me.Panel1.Controls.Add(Me.lbl_tb5)
+        Me.Panel1.Controls.Add(Me.lbl_tb4)
+        Me.Panel1.Controls.Add(Me.lbl_tb3)
+        Me.Panel1.Controls.Add(Me.lbl_tb2)
+        Me.Panel1.Controls.Add(Me.lbl_tb1)
+        Me.Panel1.Controls.Add(Me.Panel2)
+        Me.Panel1.Location = New System.Drawing.Point(0, 80)
+        Me.Panel1.Size = New System.Drawing.Size(240, 136)
+        '
+        'txt_tb9
+        '
+        Me.txt_tb9.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb9.Location = New System.Drawing.Point(216, 3)
+        Me.txt_tb9.MaxLength = 3
+        Me.txt_tb9.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb9.Text = ""
+        '
+        'txt_tb8
+        '
+        Me.txt_tb8.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb8.Location = New System.Drawing.Point(189, 3)
+        Me.txt_tb8.MaxLength = 3
+        Me.txt_tb8.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb8.Text = ""
+        '
+        'txt_tb7
+        '
+        Me.txt_tb7.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb7.Location = New System.Drawing.Point(162, 3)
+        Me.txt_tb7.MaxLength = 3
+        Me.txt_tb7.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb7.Text = ""
+        '
+        'txt_tb6
+        '
+        Me.txt_tb6.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb6.Location = New System.Drawing.Point(135, 3)
+        Me.txt_tb6.MaxLength = 3
+        Me.txt_tb6.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb6.Text = ""
+        '
+        'txt_tb5
+        '
+        Me.txt_tb5.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb5.Location = New System.Drawing.Point(108, 3)
+        Me.txt_tb5.MaxLength = 3
+        Me.txt_tb5.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb5.Text = ""
+        '
+        'txt_tb4
+        '
+        Me.txt_tb4.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb4.Location = New System.Drawing.Point(81, 3)
+        Me.txt_tb4.MaxLength = 3
+        Me.txt_tb4.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb4.Text = ""
+        '
+        'txt_tb3
+        '
+        Me.txt_tb3.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb3.Location = New System.Drawing.Point(54, 3)
+        Me.txt_tb3.MaxLength = 3
+        Me.txt_tb3.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb3.Text = ""
+        '
+        'txt_tb2
+        '
+        Me.txt_tb2.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb2.Location = New System.Drawing.Point(27, 3)
+        Me.txt_tb2.MaxLength = 3
+        Me.txt_tb2.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb2.Text = ""
+        '
+        'txt_tb1
+        '
+        Me.txt_tb1.Font = New System.Drawing.Font("Arial", 6.0!, System.Drawing.FontStyle.Regular)
+        Me.txt_tb1.Location = New System.Drawing.Point(0, 3)
+        Me.txt_tb1.MaxLength = 3
+        Me.txt_tb1.Size = New System.Drawing.Size(27, 17)
+        Me.txt_tb1.Text = ""
+        '
+        'lbl_tb9
+        '
+        Me.lbl_tb9.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb9.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb9.Location = New System.Drawing.Point(216, 112)
+        Me.lbl_tb9.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb9.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb8
+        '
+        Me.lbl_tb8.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb8.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb8.Location = New System.Drawing.Point(189, 112)
+        Me.lbl_tb8.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb8.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb7
+        '
+        Me.lbl_tb7.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb7.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb7.Location = New System.Drawing.Point(162, 112)
+        Me.lbl_tb7.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb7.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb6
+        '
+        Me.lbl_tb6.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb6.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb6.Location = New System.Drawing.Point(135, 112)
+        Me.lbl_tb6.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb6.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb5
+        '
+        Me.lbl_tb5.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb5.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb5.Location = New System.Drawing.Point(108, 112)
+        Me.lbl_tb5.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb5.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb4
+        '
+        Me.lbl_tb4.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb4.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb4.Location = New System.Drawing.Point(81, 112)
+        Me.lbl_tb4.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb4.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb3
+        '
+        Me.lbl_tb3.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb3.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb3.Location = New System.Drawing.Point(54, 112)
+        Me.lbl_tb3.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb3.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb2
+        '
+        Me.lbl_tb2.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb2.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb2.Location = New System.Drawing.Point(27, 112)
+        Me.lbl_tb2.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb2.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'lbl_tb1
+        '
+        Me.lbl_tb1.Font = New System.Drawing.Font("01 Digit", 6.75!, System.Drawing.FontStyle.Regular)
+        Me.lbl_tb1.ForeColor = System.Drawing.Color.Black
+        Me.lbl_tb1.Location = New System.Drawing.Point(0, 112)
+        Me.lbl_tb1.Size = New System.Drawing.Size(27, 18)
+        Me.lbl_tb1.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.Silver
+        Me.Panel2.Controls.Add(Me.chk_tb9)
+        Me.Panel2.Controls.Add(Me.chk_tb8)
+        Me.Panel2.Controls.Add(Me.chk_tb7)
+        Me.Panel2.Controls.Add(Me.chk_tb6)
+        Me.Panel2.Controls.Add(Me.chk_tb5)
+        Me.Panel2.Controls.Add(Me.chk_tb4)
+        Me.Panel2.Controls.Add(Me.chk_tb3)
+        Me.Panel2.Controls.Add(Me.chk_tb2)
+        Me.Panel2.Controls.Add(Me.chk_tb1)
+        Me.Panel2.Enabled = False
+        Me.Panel2.Location = New System.Drawing.Point(0, 24)
+        Me.Panel2.Size = New System.Drawing.Size(240, 24)
+        '
+        'chk_tb9
+        '
+        Me.chk_tb9.Location = New System.Drawing.Point(224, 4)
+        Me.chk_tb9.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb9.Text = "0"
+        '
+        'chk_tb8
+        '
+        Me.chk_tb8.Location = New System.Drawing.Point(198, 4)
+        Me.chk_tb8.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb8.Text = "0"
+        '
+        'chk_tb7
+        '
+        Me.chk_tb7.Location = New System.Drawing.Point(169, 4)
+        Me.chk_tb7.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb7.Text = "0"
+        '
+        'chk_tb6
+        '
+        Me.chk_tb6.Location = New System.Drawing.Point(142, 4)
+        Me.chk_tb6.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb6.Text = "0"
+        '
+        'chk_tb5
+        '
+        Me.chk_tb5.Location = New System.Drawing.Point(115, 4)
+        Me.chk_tb5.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb5.Text = "0"
+        '
+        'chk_tb4
+        '
+        Me.chk_tb4.Location = New System.Drawing.Point(88, 4)
+        Me.chk_tb4.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb4.Text = "0"
+        '
+        'chk_tb3
+        '
+        Me.chk_tb3.Location = New System.Drawing.Point(61, 4)
+        Me.chk_tb3.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb3.Text = "0"
+        '
+        'chk_tb2
+        '
+        Me.chk_tb2.Location = New System.Drawing.Point(35, 4)
+        Me.chk_tb2.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb2.Text = "0"
+        '
+        'chk_tb1
+        '
+        Me.chk_tb1.Location = New System.Drawing.Point(6, 4)
+        Me.chk_tb1.Size = New System.Drawing.Size(16, 16)
+        Me.chk_tb1.Text = "0"
+        '
+        'lblCountDown
+        '
+        Me.lblCountDown.Font = New System.Drawing.Font("Arial", 21.75!, System.Drawing.FontStyle.Regular)
+        Me.lblCountDown.ForeColor = System.Drawing.Color.Blue
+        Me.lblCountDown.Location = New System.Drawing.Point(192, 216)
+        Me.lblCountDown.Size = New System.Drawing.Size(48, 36)
+        Me.lblCountDown.Text = "10"
+        Me.lblCountDown.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'cmdPause
+        '
+        Me.cmdPause.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.cmdPause.Location = New System.Drawing.Point(56, 6)
+        Me.cmdPause.Size = New System.Drawing.Size(56, 20)
+        Me.cmdPause.Text = "PAUSE"
+        Me.cmdPause.Visible = False
+        '
+        'cmdStart
+        '
+        Me.cmdStart.Enabled = False
+        Me.cmdStart.Location = New System.Drawing.Point(56, 6)
+        Me.cmdStart.Size = New System.Drawing.Size(56, 20)
+        Me.cmdStart.Text = "START"
+        '
+        'cmdStop
+        '
+        Me.cmdStop.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.cmdStop.Location = New System.Drawing.Point(120, 6)
+        Me.cmdStop.Size = New System.Drawing.Size(56, 20)
+        Me.cmdStop.Text = "STOP"
+        '
+        'lbl_IntCount
+        '
+        Me.lbl_IntCount.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Regular)
+        Me.lbl_IntCount.ForeColor = System.Drawing.Color.Blue
+        Me.lbl_IntCount.Location = New System.Drawing.Point(32, 6)
+        Me.lbl_IntCount.Size = New System.Drawing.Size(16, 24)
+        Me.lbl_IntCount.Text = "1"
+        Me.lbl_IntCount.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
+        'lblTime
+        '
+        Me.lblTime.Location = New System.Drawing.Point(8, 230)
+        Me.lblTime.Size = New System.Drawing.Size(176, 16)
+        Me.lblTime.Text = "Label10"
+        Me.lblTime.Visible = False
+        '
+        'Timer2
+        '
+        Me.Timer2.Interval = 1000
+        '
+        'lbl_BlockCount
+        '
+        Me.lbl_BlockCount.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Regular)
+        Me.lbl_BlockCount.ForeColor = System.Drawing.Color.Blue
+        Me.lbl_BlockCount.Location = New System.Drawing.Point(6, 6)
+        Me.lbl_BlockCount.Size = New System.Drawing.Size(22, 24)
+        Me.lbl_BlockCount.Text = "1"
+        Me.lbl_BlockCount.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Label9
+        '
+        Me.Label9.Font = New System.Drawing.Font("Arial", 14.75!, System.Drawing.FontStyle.Regular)
+        Me.Label9.ForeColor = System.Drawing.Color.Blue
+        Me.Label9.Location = New System.Drawing.Point(24, 1)
+        Me.Label9.Size = New System.Drawing.Size(8, 20)
+        Me.Label9.Text = "-"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'cmdReset
+        '
+        Me.cmdReset.Enabled = False
+        Me.cmdReset.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.cmdReset.Location = New System.Drawing.Point(174, 251)
+        Me.cmdReset.Size = New System.Drawing.Size(64, 18)
+        Me.cmdReset.Text = "reset timer"
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.Location = New System.Drawing.Point(8, 30)
+        Me.CheckBox1.Size = New System.Drawing.Size(120, 16)
+        Me.CheckBox1.Text = "Lock/Unlock fields"
+        '
+        'Button1
+        '
+        Me.Button1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Button1.Location = New System.Drawing.Point(207, 32)
+        Me.Button1.Size = New System.Drawing.Size(32, 18)
+        Me.Button1.Text = "kbd"
+        '
+        'txt_ERR
+        '
+        Me.txt_ERR.Location = New System.Drawing.Point(64, 224)
+        Me.txt_ERR.Size = New System.Drawing.Size(16, 22)
+        Me.txt_ERR.Text = "0"
+        Me.txt_ERR.Visible = False
+        '
+        'cmd_DefaultAll
+        '
+        Me.cmd_DefaultAll.Enabled = False
+        Me.cmd_DefaultAll.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.cmd_DefaultAll.Location = New System.Drawing.Point(8, 251)
+        Me.cmd_DefaultAll.Size = New System.Drawing.Size(80, 18)
+        Me.cmd_DefaultAll.Text = "DEFAULT all"
+        '
+        'chk_DefaultAll
+        '
+        Me.chk_DefaultAll.Location = New System.Drawing.Point(104, 253)
+        Me.chk_DefaultAll.Size = New System.Drawing.Size(16, 16)
+        Me.chk_DefaultAll.Text = "CheckBox2"
+        Me.chk_DefaultAll.Visible = False
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Label1.ForeColor = System.Drawing.Color.Blue
+        Me.Label1.Location = New System.Drawing.Point(80, 65)
+        Me.Label1.Size = New System.Drawing.Size(80, 14)
+        Me.Label1.Text = "Target A,B,C's"
+        '
+        'Button2
+        '
+        Me.Button2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Button2.Location = New System.Drawing.Point(192, 8)
+        Me.Button2.Size = New System.Drawing.Size(48, 18)
+        Me.Button2.Text = "Home"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.Enabled = False
+        Me.ComboBox1.Font = New System.Drawing.Font("01 Digit", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.ComboBox1.Items.Add("")
+        Me.ComboBox1.Items.Add("A")
+        Me.ComboBox1.Items.Add("B")
+        Me.ComboBox1.Items.Add("C")
+        Me.ComboBox1.Location = New System.Drawing.Point(8, 48)
+        Me.ComboBox1.Size = New System.Drawing.Size(40, 19)
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Label2.ForeColor = System.Drawing.Color.DarkViolet
+        Me.Label2.Location = New System.Drawing.Point(48, 50)
+        Me.Label2.Size = New System.Drawing.Size(72, 14)
+        Me.Label2.Text = "Assign ABC"
+        '
+        'txt_TBfocus
+        '
+        Me.txt_TBfocus.Location = New System.Drawing.Point(88, 224)
+        Me.txt_TBfocus.Size = New System.Drawing.Size(16, 22)
+        Me.txt_TBfocus.Text = "0"
+        Me.txt_TBfocus.Visible = False
+        '
+        'txt_LBLcolor
+        '
+        Me.txt_LBLcolor.Location = New System.Drawing.Point(112, 224)
+        Me.txt_LBLcolor.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBLcolor.Text = "0"
+        Me.txt_LBLcolor.Visible = False
+        '
+        'txt_LBL1_ColorConf
+        '
+        Me.txt_LBL1_ColorConf.Location = New System.Drawing.Point(0, 272)
+        Me.txt_LBL1_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL1_ColorConf.Text = "x"
+        Me.txt_LBL1_ColorConf.Visible = False
+        '
+        'txt_LBL2_ColorConf
+        '
+        Me.txt_LBL2_ColorConf.Location = New System.Drawing.Point(24, 272)
+        Me.txt_LBL2_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL2_ColorConf.Text = "x"
+        Me.txt_LBL2_ColorConf.Visible = False
+        '
+        'txt_LBL3_ColorConf
+        '
+        Me.txt_LBL3_ColorConf.Location = New System.Drawing.Point(48, 272)
+        Me.txt_LBL3_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL3_ColorConf.Text = "x"
+        Me.txt_LBL3_ColorConf.Visible = False
+        '
+        'txt_LBL4_ColorConf
+        '
+        Me.txt_LBL4_ColorConf.Location = New System.Drawing.Point(72, 272)
+        Me.txt_LBL4_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL4_ColorConf.Text = "x"
+        Me.txt_LBL4_ColorConf.Visible = False
+        '
+        'txt_LBL8_ColorConf
+        '
+        Me.txt_LBL8_ColorConf.Location = New System.Drawing.Point(168, 272)
+        Me.txt_LBL8_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL8_ColorConf.Text = "x"
+        Me.txt_LBL8_ColorConf.Visible = False
+        '
+        'txt_LBL7_ColorConf
+        '
+        Me.txt_LBL7_ColorConf.Location = New System.Drawing.Point(144, 272)
+        Me.txt_LBL7_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL7_ColorConf.Text = "x"
+        Me.txt_LBL7_ColorConf.Visible = False
+        '
+        'txt_LBL6_ColorConf
+        '
+        Me.txt_LBL6_ColorConf.Location = New System.Drawing.Point(120, 272)
+        Me.txt_LBL6_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL6_ColorConf.Text = "x"
+        Me.txt_LBL6_ColorConf.Visible = False
+        '
+        'txt_LBL5_ColorConf
+        '
+        Me.txt_LBL5_ColorConf.Location = New System.Drawing.Point(96, 272)
+        Me.txt_LBL5_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL5_ColorConf.Text = "x"
+        Me.txt_LBL5_ColorConf.Visible = False
+        '
+        'txt_LBL9_ColorConf
+        '
+        Me.txt_LBL9_ColorConf.Location = New System.Drawing.Point(192, 272)
+        Me.txt_LBL9_ColorConf.Size = New System.Drawing.Size(16, 22)
+        Me.txt_LBL9_ColorConf.Text = "x"
+        Me.txt_LBL9_ColorConf.Visible = False
+        '
+        'Label3
+        '
+        Me.Label3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Label3.ForeColor = System.Drawing.Color.Gray
+        Me.Label3.Location = New System.Drawing.Point(219, 274)
+        Me.Label3.Size = New System.Drawing.Size(16, 14)
+        Me.Label3.Text = "I"
+        '
+        'lbl_ET
+        '
+        Me.lbl_ET.ForeColor = System.Drawing.Color.Blue
+        Me.lbl_ET.Location = New System.Drawing.Point(144, 40)
+        Me.lbl_ET.Size = New System.Drawing.Size(32, 16)
+        Me.lbl_ET.Text = "0"
+        '
+        'txt_PauseColor
+        '
+        Me.txt_PauseColor.Location = New System.Drawing.Point(280, 16)
+        Me.txt_PauseColor.Size = New System.Drawing.Size(16, 22)
+        Me.txt_PauseColor.Text = "0"
+        '
+        'lbl_PreTime
+        '
+        Me.lbl_PreTime.ForeColor = System.Drawing.Color.Magenta
+        Me.lbl_PreTime.Location = New System.Drawing.Point(176, 56)
+        Me.lbl_PreTime.Size = New System.Drawing.Size(40, 16)
+        Me.lbl_PreTime.Text = "0"
+        '
+        'Interval
+        '
+        Me.ClientSize = New System.Drawing.Size(510, 294)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.lbl_PreTime)
+        Me.Controls.Add(Me.txt_PauseColor)
+        Me.Controls.Add(Me.lbl_ET)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txt_LBL9_ColorConf)
+        Me.Controls.Add(Me.txt_LBL8_ColorConf)
+        Me.Controls.Add(Me.txt_LBL7_ColorConf)
+        Me.Controls.Add(Me.txt_LBL6_ColorConf)
+        Me.Controls.Add(Me.txt_LBL5_ColorConf)
+        Me.Controls.Add(Me.txt_LBL4_ColorConf)
+        Me.Controls.Add(Me.txt_LBL3_ColorConf)
+        Me.Controls.Add(Me.txt_LBL2_ColorConf)
+        Me.Controls.Add(Me.txt_LBL1_ColorConf)
+        Me.Controls.Add(Me.txt_LBLcolor)
+        Me.Controls.Add(Me.txt_TBfocus)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.chk_DefaultAll)
+        Me.Controls.Add(Me.cmd_DefaultAll)
+        Me.Controls.Add(Me.txt_ERR)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.cmdReset)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.lbl_BlockCount)
+        Me.Controls.Add(Me.lblTime)
+        Me.Controls.Add(Me.lbl_IntCount)
+        Me.Controls.Add(Me.cmdStop)
+        Me.Controls.Add(Me.cmdStart)
+        Me.Controls.Add(Me.cmdPause)
+        Me.Controls.Add(Me.lblCountDown)
+        Me.Controls.Add(Me.Panel1)
+
+    End Sub
+
+End Class
