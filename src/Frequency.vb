@@ -89,17 +89,6 @@ Partial Public Class Frequency
 #Region "BusySysCode"
 #Region "Public Variables, Win32 API Declarations and Enumarations"
     ''' <summary>
-    ''' The numbers, not the names, are what SetPowerRequirement receives as the device state, so
-    ''' renumbering a member changes the state requested from the device.
-    ''' </summary>
-    Private Enum PowerState
-        DeviceOff = 0
-        DeviceOn = 1
-        DeviceLow = 2
-        DeviceMax = 3
-        DeviceIdle = 4
-    End Enum
-    ''' <summary>
     ''' The returned handle keeps the requirement in force until it is given to
     ''' ReleasePowerRequirement; IntPtr.Zero for pvSystemState applies it whatever the system power
     ''' state.

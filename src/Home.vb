@@ -81,6 +81,7 @@ errorhandler:
         ElseIf Me.ComboBox1.SelectedIndex = 4 Then
             o_StopWatch.Show()
         End If
+        Timer1.Enabled = True
 
         'Preview time
         If Me.CheckBox1.Checked = True Then
