@@ -215,7 +215,7 @@ ErrorHandler:
 
             ' Elapsed time is measured in Now.Ticks units of 100 ns. One count is added only after
             ' more than DesiredTime ticks have passed.
-            If DesiredTime < Now.Ticks - TempTime Then ' set desired time as a constant to test immediately.
+            If DesiredTime < Now.Ticks - TempTime Then
                 ' The reference restarts at the current time, so any overshoot past DesiredTime is
                 ' not carried into the next count.
                 TempTime = Now.Ticks 'reset reference time

@@ -156,7 +156,7 @@ Partial Public Class Duration
     ''' </summary>
     Private Declare Function GetTickCount Lib "kernel32" () As Long
     Private TempTime As Long
-    Private DesiredTime As Long
+    Private DesiredTime As Long = TimeSpan.TicksPerSecond
     Private ExitFunction As Boolean
 
 #Region "Turn Screen ON"

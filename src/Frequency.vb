@@ -75,7 +75,7 @@ Partial Public Class Frequency
     'the start time and the time at which the message box 
     'will be displayed
     Dim TempTime As Long
-    Dim DesiredTime As Long
+    Dim DesiredTime As Long = TimeSpan.TicksPerSecond
     'declaration of a boolean value to check if the 
     'loop should continue to execue
     Dim ExitFunction As Boolean

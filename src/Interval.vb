@@ -21,7 +21,7 @@ Public Class Interval
     ''' that must be exceeded before the next step. ExitFunction ends the timing loop when True.
     ''' </summary>
     Dim TempTime As Long    'Please create LOCAL Variable for Time Type!
-    Dim DesiredTime As Long
+    Dim DesiredTime As Long = TimeSpan.TicksPerSecond
     Dim ExitFunction As Boolean
 #End Region
 #Region "PowerMgmt"

@@ -8,7 +8,7 @@ Partial Public Class Momentary
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents lbl_IntCount As System.Windows.Forms.Label
     Private TempTime As Long
-    Private DesiredTime As Long
+    Private DesiredTime As Long = TimeSpan.TicksPerSecond
     Private ExitFunction As Boolean
     ''' <summary>
     ''' GetTickCount returns the milliseconds since the device started. The counter wraps to zero

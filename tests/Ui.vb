@@ -47,11 +47,28 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' Opens a method form from Home with target 1 named "ab", tagged A and locked.
+    ''' </summary>
+    Function Ready(ByVal method As Integer) As Form
+        Dim f As Form = Begin(Home(), method)
+        Target(f, 1, "ab", 1)
+        Tick(Part(f, "CheckBox1"), True)
+        Return f
+    End Function
+
+    ''' <summary>
     ''' Runs act once, at the first moment cond holds while messages are pumped.
     ''' </summary>
     Sub At(ByVal cond As Func(Of Boolean), ByVal act As Action)
         Steps.Add(New KeyValuePair(Of Func(Of Boolean), Action)(cond, act))
     End Sub
+
+    ''' <summary>
+    ''' A control of a form, by name, for code that serves all four method forms.
+    ''' </summary>
+    Function Part(ByVal f As Form, ByVal name As String) As Object
+        Return f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    End Function
 
     Sub Wait(ByVal seconds As Double)
         Dim till As Date = Now.AddSeconds(seconds)
@@ -80,12 +97,12 @@ Module Ui
     ''' Names target n of a method form and tags it (1 A, 2 B, 3 C) as a user does: focus the
     ''' field, type, pick the tag.
     ''' </summary>
-    Sub Target(ByVal f As Object, ByVal n As Integer, ByVal name As String, ByVal tag As Integer)
-        Dim t As TextBox = CallByName(f, "txt_tb" & n, CallType.Get)
+    Sub Target(ByVal f As Form, ByVal n As Integer, ByVal name As String, ByVal tag As Integer)
+        Dim t As TextBox = Part(f, "txt_tb" & n)
         t.Focus()
         t.Text = name
-        f.ComboBox1.Focus()
-        f.ComboBox1.SelectedIndex = tag
+        Part(f, "ComboBox1").Focus()
+        Part(f, "ComboBox1").SelectedIndex = tag
     End Sub
 
     ''' <summary>
