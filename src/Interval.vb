@@ -416,8 +416,9 @@ Error_:
     ''' <summary>
     ''' Appends one observation row to \DATA\Interval\Interval.xls. The row is "block.interval,"
     ''' followed by nine comma-separated fields, each made of tick flag, tag, "_" and target text.
-    ''' Example: block 2, interval 3, target 1 "ab" tagged A and ticked, target 2 empty gives
-    ''' "2.3,1A_ab,0x_,…". The file is plain comma-separated text despite its .xls name.
+    ''' Example: block 2, interval 3, target 1 "ab" tagged A and ticked, target 2 left empty (the
+    ''' lock marks it "X") gives "2.3,1A_ab,0x_X,…". The file is plain comma-separated text despite
+    ''' its .xls name.
     ''' </summary>
     Public Sub Write_TRIALData_XLS()
         On Error GoTo Error_
@@ -680,7 +681,8 @@ Error_:
     ''' <summary>
     ''' Runs on both lock and unlock, and checks its rules in order. At least one target must be
     ''' named. Empty targets are marked gray with tag "x". Any named target without an A/B/C tag
-    ''' cancels the lock without a message. Only then are the fields locked and Start enabled.
+    ''' cancels the lock without a message. Only then are the fields locked and Start enabled, and
+    ''' CheckBox_Set enables the tick boxes of the named targets.
     ''' </summary>
     Private Sub CheckBox1_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckStateChanged
 
@@ -852,6 +854,7 @@ Error_:
                 Labels(m) = Color.LightGray
             End If
         Next m
+        CheckBox_Set()
         Exit Sub
 Error_:
         Dim ErrorNumber = Err.Number

@@ -106,10 +106,18 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Ticks or unticks a box as a click does.
+    ''' Ticks or unticks a box as a click does; a disabled box takes no click.
     ''' </summary>
     Sub Tick(ByVal box As CheckBox, ByVal value As Boolean)
-        box.CheckState = If(value, CheckState.Checked, CheckState.Unchecked)
+        If box.Enabled Then box.CheckState = If(value, CheckState.Checked, CheckState.Unchecked)
+    End Sub
+
+    ''' <summary>
+    ''' Presses STOP once the session has run for the given seconds.
+    ''' </summary>
+    Sub StopAfter(ByVal f As Form, ByVal seconds As Double)
+        Dim t0 As Date = Now
+        At(Function() (Now - t0).TotalSeconds > seconds, Sub() Part(f, "cmdStop").PerformClick())
     End Sub
 
     ''' <summary>
