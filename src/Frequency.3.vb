@@ -503,6 +503,7 @@ Err_Handler:
                 
         CheckBox1.Enabled = True
         ComboBox1.Enabled = True
+        Enable_cmd()
 
         Exit Sub
 
