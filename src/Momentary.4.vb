@@ -26,7 +26,8 @@ ErrorHandler:
     'Start Button
     Private Sub cmdStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStart.Click
         On Error GoTo ErrorHandler
-        Panel2.Enabled = True
+        ' A session starts at countdown 10, when the tick strip is closed.
+        Panel2.Enabled = False
         Call Pseudo_Timer2_Tick()
         Exit Sub
 ErrorHandler:
