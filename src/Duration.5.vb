@@ -308,15 +308,16 @@ ErrorHandler:
     End Sub
     Private Sub cmdStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStop.Click
         On Error GoTo ErrorHandler
-        chk_tb1.Checked = False
-        chk_tb2.Checked = False
-        chk_tb3.Checked = False
-        chk_tb4.Checked = False
-        chk_tb5.Checked = False
-        chk_tb6.Checked = False
-        chk_tb7.Checked = False
-        chk_tb8.Checked = False
-        chk_tb9.Checked = False
+        ' Closes every open episode; setting CheckState raises CheckStateChanged on every runtime.
+        chk_tb1.CheckState = CheckState.Unchecked
+        chk_tb2.CheckState = CheckState.Unchecked
+        chk_tb3.CheckState = CheckState.Unchecked
+        chk_tb4.CheckState = CheckState.Unchecked
+        chk_tb5.CheckState = CheckState.Unchecked
+        chk_tb6.CheckState = CheckState.Unchecked
+        chk_tb7.CheckState = CheckState.Unchecked
+        chk_tb8.CheckState = CheckState.Unchecked
+        chk_tb9.CheckState = CheckState.Unchecked
 
         ExitFunction = True
         cmdPause.Enabled = False
