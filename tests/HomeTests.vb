@@ -32,6 +32,15 @@ Public Class HomeTests
     End Sub
 
     <Fact>
+    Sub Begin_StartsHomesClock()
+        Dim h As Home = Ui.Home()
+        Ui.Begin(h, 0)
+        Dim stamp As String = h.lbl_DateTime.Text
+        Ui.Wait(1.5)
+        Assert.NotEqual(stamp, h.lbl_DateTime.Text)
+    End Sub
+
+    <Fact>
     Sub PresetBoxes_AddUpInTheOpenedForm()
         Dim h As Home = Ui.Home()
         h.CheckBox1.Checked = True
