@@ -347,6 +347,7 @@ Partial Public Class Frequency
         '
         'cmdStart
         '
+        Me.cmdStart.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
         Me.cmdStart.Enabled = False
         Me.cmdStart.Location = New System.Drawing.Point(56, 6)
         Me.cmdStart.Size = New System.Drawing.Size(56, 20)
