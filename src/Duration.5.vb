@@ -33,10 +33,6 @@ ErrorHandler:
     End Sub
     Private Sub cmdStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStart.Click
         On Error GoTo ErrorHandler
-        ' The counting loop starts before the lock check. The lines below run only after the loop
-        ' has ended.
-        Pseudo_Timer2_Tick()
-
         If CheckBox1.Checked = False Then
             MsgBox("Please 'Lock Fields'.")
 
@@ -79,6 +75,8 @@ ErrorHandler:
         If chk_tb9.Checked = True Then
             chk_tb9.BackColor = System.Drawing.Color.Lime
         End If
+        ' The counting loop runs last; it returns only once the session stops or pauses.
+        Pseudo_Timer2_Tick()
 
 ExitSub:
         Exit Sub
@@ -197,6 +195,7 @@ ErrorHandler:
 
 
         ExitFunction = False
+        txt_PauseColor.Text = 0
         TempTime = Now.Ticks 'get a good reference time
         cmd_DefaultAll.Enabled = False
         cmdStop.Enabled = True
@@ -252,7 +251,6 @@ ErrorHandler:
                 ' paused.
                 If txt_PauseColor.Text = 1 Then 'if the user clicks the Pause button then exit timer.
                     ExitFunction = True
-                    txt_PauseColor.Text = 0
                 End If
                 ' This is a text match with the preset. A preset written differently from the
                 ' count, such as "05" against "5", never triggers the stop.

@@ -47,15 +47,15 @@ Err_txt_tb9_TextChanged:
         j(7) = txt_tb8.Text
         j(8) = txt_tb9.Text
         Dim c(9) As Object
-        c(0) = lbl_tb1.BackColor
-        c(1) = lbl_tb2.BackColor
-        c(2) = lbl_tb3.BackColor
-        c(3) = lbl_tb4.BackColor
-        c(4) = lbl_tb5.BackColor
-        c(5) = lbl_tb6.BackColor
-        c(6) = lbl_tb7.BackColor
-        c(7) = lbl_tb8.BackColor
-        c(8) = lbl_tb9.BackColor
+        c(0) = lbl_tb1
+        c(1) = lbl_tb2
+        c(2) = lbl_tb3
+        c(3) = lbl_tb4
+        c(4) = lbl_tb5
+        c(5) = lbl_tb6
+        c(6) = lbl_tb7
+        c(7) = lbl_tb8
+        c(8) = lbl_tb9
 
         For i = 0 To 8
             If j(i) = "" Then
@@ -67,10 +67,10 @@ Err_txt_tb9_TextChanged:
 
         ' Nine empty boxes means no target was given, so the lock is refused.
         If txt_ERR.Text = 9 Then
+            If CheckBox1.Checked = True Then MsgBox("You must specify at least one target A,B,C.")
             ' Unchecking here raises CheckStateChanged again, so this whole handler runs once more
-            ' with the box unchecked before this call returns.
+            ' with the box unchecked, and no message, before this call returns.
             CheckBox1.Checked = False
-            MsgBox("You must specify at least one target A,B,C.")
             Exit Sub
         End If
 
@@ -205,7 +205,7 @@ Err_txt_tb9_TextChanged:
 
         For i = 0 To 8
             If j(i) = "" Then
-                c(i) = Color.LightGray
+                c(i).BackColor = Color.LightGray
             End If
         Next
 

@@ -367,11 +367,11 @@ ErrorHandler:
         ' True opens the file for append and creates it if absent, so earlier records are kept.
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            ' lbl_StartTime is shared by every timer, so each record carries whatever start text
-            ' is showing when it is written. An underscore or comma typed into a field cannot be
-            ' told apart from the separators. An empty LED makes the record start with an
+            ' Each box keeps the start time of its own episode in its Tag, since lbl_StartTime
+            ' shows only the latest check of any box. An underscore or comma typed into a field
+            ' cannot be told apart from the separators. An empty LED makes the record start with an
             ' underscore.
-            oWrite.Write(txt_LBL1_ColorConf.Text & "_" & txt_tb1.Text & "_" & lbl_StartTime.Text & "_" & tb1_et.Text & ",")
+            oWrite.Write(txt_LBL1_ColorConf.Text & "_" & txt_tb1.Text & "_" & chk_tb1.Tag & "_" & tb1_et.Text & ",")
 
         End If
         oWrite.Close()
@@ -395,7 +395,7 @@ ErrorHandler:
         TheFile = TheFolder & "Duration.xls"
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            oWrite.Write(txt_LBL2_ColorConf.Text & "_" & txt_tb2.Text & "_" & lbl_StartTime.Text & "_" & tb2_et.Text & ",")
+            oWrite.Write(txt_LBL2_ColorConf.Text & "_" & txt_tb2.Text & "_" & chk_tb2.Tag & "_" & tb2_et.Text & ",")
 
         End If
         oWrite.Close()
@@ -419,7 +419,7 @@ ErrorHandler:
         TheFile = TheFolder & "Duration.xls"
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            oWrite.Write(txt_LBL3_ColorConf.Text & "_" & txt_tb3.Text & "_" & lbl_StartTime.Text & "_" & tb3_et.Text & ",")
+            oWrite.Write(txt_LBL3_ColorConf.Text & "_" & txt_tb3.Text & "_" & chk_tb3.Tag & "_" & tb3_et.Text & ",")
 
         End If
         oWrite.Close()
@@ -443,7 +443,7 @@ ErrorHandler:
         TheFile = TheFolder & "Duration.xls"
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            oWrite.Write(txt_LBL4_ColorConf.Text & "_" & txt_tb4.Text & "_" & lbl_StartTime.Text & "_" & tb4_et.Text & ",")
+            oWrite.Write(txt_LBL4_ColorConf.Text & "_" & txt_tb4.Text & "_" & chk_tb4.Tag & "_" & tb4_et.Text & ",")
 
         End If
         oWrite.Close()
@@ -467,7 +467,7 @@ ErrorHandler:
         TheFile = TheFolder & "Duration.xls"
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            oWrite.Write(txt_LBL5_ColorConf.Text & "_" & txt_tb5.Text & "_" & lbl_StartTime.Text & "_" & tb5_et.Text & ",")
+            oWrite.Write(txt_LBL5_ColorConf.Text & "_" & txt_tb5.Text & "_" & chk_tb5.Tag & "_" & tb5_et.Text & ",")
 
         End If
         oWrite.Close()
@@ -491,7 +491,7 @@ ErrorHandler:
         TheFile = TheFolder & "Duration.xls"
         Dim oWrite As New System.IO.StreamWriter(TheFile, True)
         If IO.File.Exists(TheFile) Then
-            oWrite.Write(txt_LBL6_ColorConf.Text & "_" & txt_tb6.Text & "_" & lbl_StartTime.Text & "_" & tb6_et.Text & ",")
+            oWrite.Write(txt_LBL6_ColorConf.Text & "_" & txt_tb6.Text & "_" & chk_tb6.Tag & "_" & tb6_et.Text & ",")
 
         End If
         oWrite.Close()

@@ -21,9 +21,9 @@ Partial Public Class Duration
         Dim fs As New System.IO.StreamWriter(FileName, True)
         If System.IO.File.Exists(FileName) Then
             ' The record is colour_label_starttime_elapsed plus a comma and no line break, so
-            ' every stop in a session shares one line until the totals end it. lbl_StartTime holds
-            ' the time of the latest check of any box, not necessarily this one.
-            fs.Write(txt_LBL7_ColorConf.Text & "_" & txt_tb7.Text & "_" & lbl_StartTime.Text & "_" & tb7_et.Text & ",")
+            ' every stop in a session shares one line until the totals end it. The start time is
+            ' the one kept in chk_tb7.Tag when this box was checked.
+            fs.Write(txt_LBL7_ColorConf.Text & "_" & txt_tb7.Text & "_" & chk_tb7.Tag & "_" & tb7_et.Text & ",")
         End If
         fs.Close()
         Exit Sub
@@ -42,7 +42,7 @@ Err_Renamed:
         FileName = FileName & "Duration.xls"
         Dim fs As New System.IO.StreamWriter(FileName, True)
         If System.IO.File.Exists(FileName) Then
-            fs.Write(txt_LBL8_ColorConf.Text & "_" & txt_tb8.Text & "_" & lbl_StartTime.Text & "_" & tb8_et.Text & ",")
+            fs.Write(txt_LBL8_ColorConf.Text & "_" & txt_tb8.Text & "_" & chk_tb8.Tag & "_" & tb8_et.Text & ",")
         End If
         fs.Close()
         Exit Sub
@@ -61,7 +61,7 @@ Err_Renamed:
         FileName = FileName & "Duration.xls"
         Dim fs As New System.IO.StreamWriter(FileName, True)
         If System.IO.File.Exists(FileName) Then
-            fs.Write(txt_LBL9_ColorConf.Text & "_" & txt_tb9.Text & "_" & lbl_StartTime.Text & "_" & tb9_et.Text & ",")
+            fs.Write(txt_LBL9_ColorConf.Text & "_" & txt_tb9.Text & "_" & chk_tb9.Tag & "_" & tb9_et.Text & ",")
         End If
         fs.Close()
         Exit Sub
@@ -173,6 +173,7 @@ Err_Renamed:
             ' Replaced at once below by HH:mm:ss text.
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb1.Tag = lbl_StartTime.Text
         End If
         If chk_tb1.Checked = False Then
             ' Unchecking leaves the caption as it was and only stops the timer.
@@ -213,6 +214,7 @@ Err_Renamed:
             chk_tb2.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb2.Tag = lbl_StartTime.Text
         End If
         If chk_tb2.Checked = False Then
             chk_tb2.BackColor = Color.Red
@@ -243,6 +245,7 @@ Err_Renamed:
             chk_tb3.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb3.Tag = lbl_StartTime.Text
         End If
         If chk_tb3.Checked = False Then
             chk_tb3.BackColor = Color.Red
@@ -273,6 +276,7 @@ Err_Renamed:
             chk_tb4.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb4.Tag = lbl_StartTime.Text
         End If
         If chk_tb4.Checked = False Then
             chk_tb4.BackColor = Color.Red
@@ -303,6 +307,7 @@ Err_Renamed:
             chk_tb5.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb5.Tag = lbl_StartTime.Text
         End If
         If chk_tb5.Checked = False Then
             chk_tb5.BackColor = Color.Red
@@ -333,6 +338,7 @@ Err_Renamed:
             chk_tb6.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(DateTime.Now, "HH:mm:ss")
+            chk_tb6.Tag = lbl_StartTime.Text
         End If
         If chk_tb6.Checked = False Then
             chk_tb6.BackColor = Color.Red

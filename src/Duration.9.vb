@@ -21,6 +21,7 @@ Partial Public Class Duration
             chk_tb7.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(Date.Now, "HH:mm:ss")
+            chk_tb7.Tag = lbl_StartTime.Text
         End If
 
         If chk_tb7.Checked = False Then
@@ -62,6 +63,7 @@ Err_Handler:
             chk_tb8.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(Date.Now, "HH:mm:ss")
+            chk_tb8.Tag = lbl_StartTime.Text
         End If
 
         If chk_tb8.Checked = False Then
@@ -97,6 +99,7 @@ Err_Handler:
             chk_tb9.BackColor = Color.Lime
             lbl_StartTime.Text = Date.Now
             lbl_StartTime.Text = Format(Date.Now, "HH:mm:ss")
+            chk_tb9.Tag = lbl_StartTime.Text
         End If
 
 

@@ -154,7 +154,7 @@ Partial Public Class Duration
     ''' GetTickCount gives the milliseconds since the device started. Elapsed time is the difference
     ''' of two readings: 125000 then 185000 means 60 seconds passed.
     ''' </summary>
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
+    Private Declare Function GetTickCount Lib "coredll.dll" () As Integer
     Private TempTime As Long
     Private DesiredTime As Long = TimeSpan.TicksPerSecond
     Private ExitFunction As Boolean

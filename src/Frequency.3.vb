@@ -123,6 +123,7 @@ Err_Handler:
             Exit Sub
         End If
         ExitFunction = False
+        txt_PauseColor.Text = 0
         
         TempTime = Now.Ticks
 
@@ -203,7 +204,6 @@ Err_Handler:
 
                 If txt_PauseColor.Text = 1 Then
                     ExitFunction = True
-                    txt_PauseColor.Text = 0
                 End If
                 
                 ' cmdStop_Click sets lbl_PreTime to 0, so this automatic stop fires once per run.

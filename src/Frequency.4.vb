@@ -158,15 +158,15 @@ Err_Handler:
         Arr(7) = txt_tb8.Text
         Arr(8) = txt_tb9.Text
         ReDim ArrBC(9)
-        ArrBC(0) = lbl_tb1.BackColor
-        ArrBC(1) = lbl_tb2.BackColor
-        ArrBC(2) = lbl_tb3.BackColor
-        ArrBC(3) = lbl_tb4.BackColor
-        ArrBC(4) = lbl_tb5.BackColor
-        ArrBC(5) = lbl_tb6.BackColor
-        ArrBC(6) = lbl_tb7.BackColor
-        ArrBC(7) = lbl_tb8.BackColor
-        ArrBC(8) = lbl_tb9.BackColor
+        ArrBC(0) = lbl_tb1
+        ArrBC(1) = lbl_tb2
+        ArrBC(2) = lbl_tb3
+        ArrBC(3) = lbl_tb4
+        ArrBC(4) = lbl_tb5
+        ArrBC(5) = lbl_tb6
+        ArrBC(6) = lbl_tb7
+        ArrBC(7) = lbl_tb8
+        ArrBC(8) = lbl_tb9
 
         For i = 0 To 8
 
@@ -180,9 +180,9 @@ Err_Handler:
         ' Nine blanks is the only case that rejects the lock with a message. The counter is reset
         ' so the next check starts from zero.
         If CDbl(txt_ERR.Text) = 9 Then
-            MsgBox("You must specify at least one target A,B,C.")
+            If CheckBox1.Checked = True Then MsgBox("You must specify at least one target A,B,C.")
             ' Setting Checked to False raises CheckStateChanged again, so this handler re-enters
-            ' and runs its unchecked pass before the Exit Sub below returns.
+            ' and runs its unchecked pass, with no message, before the Exit Sub below returns.
             CheckBox1.Checked = False
 
             txt_ERR.Text = 0
@@ -331,7 +331,7 @@ Err_Handler:
 
         For i = 0 To 8
             If Arr(i) = "" Then
-                ArrBC(i) = System.Drawing.Color.LightGray
+                ArrBC(i).BackColor = System.Drawing.Color.LightGray
             Else
 
             End If
@@ -376,20 +376,20 @@ Err_Handler:
         Arr(6) = txt_tb7.Text
         Arr(7) = txt_tb8.Text
         Arr(8) = txt_tb9.Text
-        ArrBC(0) = lbl_tb1.BackColor
-        ArrBC(1) = lbl_tb2.BackColor
-        ArrBC(2) = lbl_tb3.BackColor
-        ArrBC(3) = lbl_tb4.BackColor
-        ArrBC(4) = lbl_tb5.BackColor
-        ArrBC(5) = lbl_tb6.BackColor
-        ArrBC(6) = lbl_tb7.BackColor
-        ArrBC(7) = lbl_tb8.BackColor
-        ArrBC(8) = lbl_tb9.BackColor
+        ArrBC(0) = lbl_tb1
+        ArrBC(1) = lbl_tb2
+        ArrBC(2) = lbl_tb3
+        ArrBC(3) = lbl_tb4
+        ArrBC(4) = lbl_tb5
+        ArrBC(5) = lbl_tb6
+        ArrBC(6) = lbl_tb7
+        ArrBC(7) = lbl_tb8
+        ArrBC(8) = lbl_tb9
 
         For i = 0 To 8
 
             If Arr(i) = "" Then
-                ArrBC(i) = System.Drawing.Color.LightGray
+                ArrBC(i).BackColor = System.Drawing.Color.LightGray
             End If
 
         Next

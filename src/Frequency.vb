@@ -81,7 +81,7 @@ Partial Public Class Frequency
     Dim ExitFunction As Boolean
 
     'declaration of the win32 API
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
+    Private Declare Function GetTickCount Lib "coredll.dll" () As Integer
 #End Region
 
 #End Region

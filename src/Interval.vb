@@ -31,7 +31,7 @@ Public Class Interval
     Private handle As IntPtr
 #End Region
 
-    Private Declare Function GetTickCount Lib "kernel32" () As Long
+    Private Declare Function GetTickCount Lib "coredll.dll" () As Integer
 
 #Region "Main"
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -240,6 +240,7 @@ Error_:
         cmdStart.Visible = False
         cmdPause.Visible = True
         ExitFunction = False
+        txt_PauseColor.Text = 0
 
         ' TempTime is taken fresh on every start or resume, so time spent paused or stopped is not
         ' counted toward the next decrement.
@@ -318,11 +319,10 @@ Error_:
                     Panel2.Location = New Point(0, 24)
                 End If
 
-                ' A pause flag still at 1 also ends the loop at the next elapsed count and is put
-                ' back to 0. The following press of Pause then takes its first branch again.
+                ' A pause flag at 1 also ends the loop at the next elapsed count. It stays at 1, so
+                ' the following press of Pause resumes.
                 If txt_PauseColor.Text = 1 Then
                     ExitFunction = True
-                    txt_PauseColor.Text = 0
 
                 End If
 
@@ -699,15 +699,15 @@ Error_:
         texts(8) = txt_tb9.Text
 
         Dim Labels(9) As Object
-        Labels(0) = lbl_tb1.BackColor
-        Labels(1) = lbl_tb2.BackColor
-        Labels(2) = lbl_tb3.BackColor
-        Labels(3) = lbl_tb4.BackColor
-        Labels(4) = lbl_tb5.BackColor
-        Labels(5) = lbl_tb6.BackColor
-        Labels(6) = lbl_tb7.BackColor
-        Labels(7) = lbl_tb8.BackColor
-        Labels(8) = lbl_tb9.BackColor
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
 
 
         ' txt_ERR is the counter of empty target fields, and it is set back to 0 on each path out
@@ -851,7 +851,7 @@ Error_:
         Dim m As Integer
         For m = 0 To 8
             If texts(m) = "" Then
-                Labels(m) = Color.LightGray
+                Labels(m).BackColor = Color.LightGray
             End If
         Next m
         CheckBox_Set()
@@ -874,20 +874,20 @@ Error_:
         texts(7) = txt_tb8.Text
         texts(8) = txt_tb9.Text
         Dim Labels(9) As Object
-        Labels(0) = lbl_tb1.BackColor
-        Labels(1) = lbl_tb2.BackColor
-        Labels(2) = lbl_tb3.BackColor
-        Labels(3) = lbl_tb4.BackColor
-        Labels(4) = lbl_tb5.BackColor
-        Labels(5) = lbl_tb6.BackColor
-        Labels(6) = lbl_tb7.BackColor
-        Labels(7) = lbl_tb8.BackColor
-        Labels(8) = lbl_tb9.BackColor
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
 
         Dim i As Integer
         For i = 0 To 8
             If texts(i) = "" Then
-                Labels(i) = Color.LightGray
+                Labels(i).BackColor = Color.LightGray
             End If
         Next i
         Exit Sub

@@ -173,6 +173,7 @@ ErrorHandler:
             cmdStart.Visible = False
             cmdPause.Visible = True
             ExitFunction = False
+            txt_PauseColor.Text = 0
             TempTime = Now.Ticks
             cmd_DefaultAll.Enabled = False
             cmdStop.Enabled = True
@@ -286,7 +287,6 @@ ErrorHandler:
                     If Me.txt_PauseColor.Text = 1 Then
                         ExitFunction = True
 
-                        txt_PauseColor.Text = 0
                     End If
 
                     'when counters equal pre - defined time in PreTime lbl HR : MIN: SECONDS

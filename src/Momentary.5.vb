@@ -81,34 +81,33 @@ myerr:
         sRef(6) = txt_tb7.Text
         sRef(7) = txt_tb8.Text
         sRef(8) = txt_tb9.Text
-        sCon(0) = lbl_tb1.BackColor
-        sCon(1) = lbl_tb2.BackColor
-        sCon(2) = lbl_tb3.BackColor
-        sCon(3) = lbl_tb4.BackColor
-        sCon(4) = lbl_tb5.BackColor
-        sCon(5) = lbl_tb6.BackColor
-        sCon(6) = lbl_tb7.BackColor
-        sCon(7) = lbl_tb8.BackColor
-        sCon(8) = lbl_tb9.BackColor
+        sCon(0) = lbl_tb1
+        sCon(1) = lbl_tb2
+        sCon(2) = lbl_tb3
+        sCon(3) = lbl_tb4
+        sCon(4) = lbl_tb5
+        sCon(5) = lbl_tb6
+        sCon(6) = lbl_tb7
+        sCon(7) = lbl_tb8
+        sCon(8) = lbl_tb9
+        ' txt_ERR counts the blank rows of this run alone, kept as text.
+        txt_ERR.Text = 0
         For i = 0 To 8
 
             If sRef(i) = "" Then
 
-                ' txt_ERR is a running count kept as text. CDbl throws on empty or non-numeric
-                ' text, which jumps to myerr and skips every step below. The count carries over
-                ' from one run to the next.
+                ' CDbl throws on empty or non-numeric text, which jumps to myerr and skips every
+                ' step below.
                 txt_ERR.Text = CDbl(txt_ERR.Text) + 1
 
             End If
 
         Next
-        ' Only an exact 9 resets the counter and refuses the confirmation. Example: all nine boxes
-        ' blank with txt_ERR at 0 gives 9, so the box is cleared. With txt_ERR at 3 the same input
-        ' gives 12 and the run goes on.
+        ' Nine blank rows refuse the confirmation: the box is cleared.
         If CDbl(txt_ERR.Text) = 9 Then
             ' Clearing the box raises CheckStateChanged again, so this handler runs nested for the
-            ' cleared state before the next line. That nested run adds the blank count to txt_ERR
-            ' once more, and the reset below follows it.
+            ' cleared state before the next line. That nested run counts the blanks afresh, and the
+            ' reset below follows it.
             CheckBox1.Checked = False
             txt_ERR.Text = 0
             Exit Sub
@@ -303,7 +302,7 @@ myerr:
         For i = 0 To 8
 
             If sRef(i) = "" Then
-                sCon(i) = Color.LightGray
+                sCon(i).BackColor = Color.LightGray
             End If
 
         Next
@@ -314,7 +313,7 @@ myerr:
 
     ''' <summary>
     ''' Reads rows 1 to 9 into the same index layout as the confirmation handler, row N at index N -
-    ''' 1, and picks out the blank rows.
+    ''' 1, and greys the labels of the blank rows.
     ''' </summary>
     Public Sub Labels_Gray()
         On Error GoTo myerr
@@ -329,20 +328,20 @@ myerr:
         sRef(6) = txt_tb7.Text
         sRef(7) = txt_tb8.Text
         sRef(8) = txt_tb9.Text
-        sCon(0) = lbl_tb1.BackColor
-        sCon(1) = lbl_tb2.BackColor
-        sCon(2) = lbl_tb3.BackColor
-        sCon(3) = lbl_tb4.BackColor
-        sCon(4) = lbl_tb5.BackColor
-        sCon(5) = lbl_tb6.BackColor
-        sCon(6) = lbl_tb7.BackColor
-        sCon(7) = lbl_tb8.BackColor
-        sCon(8) = lbl_tb9.BackColor
+        sCon(0) = lbl_tb1
+        sCon(1) = lbl_tb2
+        sCon(2) = lbl_tb3
+        sCon(3) = lbl_tb4
+        sCon(4) = lbl_tb5
+        sCon(5) = lbl_tb6
+        sCon(6) = lbl_tb7
+        sCon(7) = lbl_tb8
+        sCon(8) = lbl_tb9
         For i = 0 To 8
 
             If sRef(i) = "" Then
 
-                sCon(i) = Color.LightGray
+                sCon(i).BackColor = Color.LightGray
             End If
         Next
         Exit Sub

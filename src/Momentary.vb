@@ -14,7 +14,7 @@ Partial Public Class Momentary
     ''' GetTickCount returns the milliseconds since the device started. The counter wraps to zero
     ''' after about 49.7 days of uptime, so an elapsed time measured across the wrap is not valid.
     ''' </summary>
-    Private Declare Function GetTickCount Lib "kernel32" Alias "GetTickCount" () As Long
+    Private Declare Function GetTickCount Lib "coredll.dll" Alias "GetTickCount" () As Integer
     '----------------------------------------------
     Private Declare Function SetPowerRequirement Lib "coredll.dll" _
         (ByVal pvDevice As String, ByVal DeviceState As PowerState, _

@@ -71,6 +71,25 @@ Public Class FormTests
         Assert.Empty(Ui.Messages)
     End Sub
 
+    ''' <summary>
+    ''' STOP while paused and reset timer: the next START counts on until STOP.
+    ''' </summary>
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    <InlineData(2)>
+    Sub AfterPauseStopAndResetTimer_StartCountsOn(ByVal method As Integer)
+        Dim f As Form = Ui.Ready(method)
+        Dim elapsed As Label = Ui.Part(f, "lbl_ET")
+        Ui.At(Function() elapsed.Text = "1", Sub() Ui.Part(f, "cmdPause").PerformClick())
+        Ui.Part(f, "cmdStart").PerformClick()
+        Ui.Part(f, "cmdStop").PerformClick()
+        Ui.Part(f, "cmdReset").PerformClick()
+        Ui.StopAfter(f, 2.5)
+        Ui.Part(f, "cmdStart").PerformClick()
+        Assert.Equal("3", elapsed.Text)
+    End Sub
+
     <Theory>
     <InlineData(0)>
     <InlineData(1)>

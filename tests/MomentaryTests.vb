@@ -31,4 +31,20 @@ Public Class MomentaryTests
                      "1.2,0A_ab,0B_cd,0x_,0x_,0x_,0x_,0x_,0x_,0x_" & NL, Ui.Since(DataFile, mark))
         Assert.Empty(Ui.Messages)
     End Sub
+
+    ''' <summary>
+    ''' Each try of the lock counts its own blank rows, so nine blanks are refused after earlier
+    ''' tries too.
+    ''' </summary>
+    <Fact>
+    Sub Lock_RefusesNineBlanksAfterEarlierTries()
+        Dim f As Momentary = Ui.Begin(Ui.Home(), 2)
+        Ui.Target(f, 1, "ab", 1)
+        Ui.Tick(f.CheckBox1, True)
+        Ui.Tick(f.CheckBox1, False)
+        Ui.Target(f, 1, "", 0)
+        Ui.Tick(f.CheckBox1, True)
+        Assert.False(f.CheckBox1.Checked)
+        Assert.False(f.cmdStart.Enabled)
+    End Sub
 End Class
