@@ -19,8 +19,6 @@ Partial Public Class Duration
 
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     ''' <summary>
@@ -81,8 +79,6 @@ ErrorHandler:
 ExitSub:
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub CheckBox_Set()
@@ -162,8 +158,6 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub CheckBox_Disable()
@@ -179,8 +173,6 @@ ErrorHandler:
         chk_tb9.Enabled = False
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
@@ -266,8 +258,6 @@ ErrorHandler:
 ' An error, such as a digit label holding non-numeric text, leaves the loop, and counting stops
 ' after the message.
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub CB_Clear()
@@ -283,8 +273,6 @@ ErrorHandler:
         chk_tb9.Text = "x"
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub Clear_CheckBoxes()
@@ -300,8 +288,6 @@ ErrorHandler:
         Me.chk_tb9.Checked = False
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub cmdStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStop.Click
@@ -331,8 +317,6 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -357,8 +341,6 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub CheckBox_Lock()
@@ -374,8 +356,6 @@ ErrorHandler:
         txt_tb9.Enabled = False
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub cmdReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
@@ -400,8 +380,6 @@ ErrorHandler:
         lbl_hr.Text = 0
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -417,8 +395,6 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb1.TextChanged
@@ -427,8 +403,6 @@ ErrorHandler:
         lbl_tb1.Text = txt_tb1.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb2.TextChanged
@@ -436,8 +410,6 @@ ErrorHandler:
         lbl_tb2.Text = txt_tb2.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb3.TextChanged
@@ -445,8 +417,6 @@ ErrorHandler:
         lbl_tb3.Text = txt_tb3.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb4.TextChanged
@@ -454,8 +424,6 @@ ErrorHandler:
         lbl_tb4.Text = txt_tb4.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb5.TextChanged
@@ -463,8 +431,6 @@ ErrorHandler:
         lbl_tb5.Text = txt_tb5.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_tb6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb6.TextChanged
@@ -472,8 +438,6 @@ ErrorHandler:
         lbl_tb6.Text = txt_tb6.Text
         Exit Sub
 ErrorHandler:
-        Dim lngResult As Integer
-        lngResult = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 

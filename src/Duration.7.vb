@@ -31,7 +31,6 @@ Partial Public Class Duration
 ErrorHandler:
         ' Any failure above jumps here. The remaining steps are skipped and only the error number
         ' and text are shown.
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -54,7 +53,6 @@ ErrorHandler:
         Call Labels_Gray()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -78,7 +76,6 @@ ErrorHandler:
         Call Labels_Gray()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -102,7 +99,6 @@ ErrorHandler:
         Call Labels_Gray()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -125,7 +121,6 @@ ErrorHandler:
         Call Labels_Gray()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -143,7 +138,6 @@ ErrorHandler:
         handle = SetPowerRequirement("BKL1:", PowerState.D0, 1, IntPtr.Zero, 0)
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -158,7 +152,6 @@ ErrorHandler:
         End If
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
 
@@ -172,7 +165,6 @@ ErrorHandler:
         Main_Form.Show()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -333,7 +325,6 @@ ErrorHandler:
         ' the index each hold a single value.
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -344,7 +335,6 @@ ErrorHandler:
         InputPanel1.Enabled = False
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 #End Region
@@ -377,7 +367,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -401,7 +390,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -425,7 +413,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -449,7 +436,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -473,7 +459,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -497,7 +482,6 @@ ErrorHandler:
         oWrite.Close()
         Exit Sub
 ErrorHandler:
-        Dim errX As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub

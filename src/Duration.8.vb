@@ -9,7 +9,7 @@ Partial Public Class Duration
     'PC write out start and stop buttons.
     Public Sub Write_tb7_ET_XLS()
         ' Appends one stop record for category 7. Categories 8 and 9 follow the same pattern.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -28,14 +28,11 @@ Partial Public Class Duration
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub Write_tb8_ET_XLS()
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -47,14 +44,11 @@ Err_Renamed:
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub Write_tb9_ET_XLS()
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -66,16 +60,13 @@ Err_Renamed:
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'Write TimeNOW(time of day) to .xls file.	
     Public Sub Write_STOP_XLS()
         ' Marks the session stop with __STOP__.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -90,16 +81,13 @@ Err_Renamed:
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'Write totals if start stop not working.	
     Public Sub Write_ABC_Totals_XLS()
         ' Appends the running totals of all nine categories and ends the row.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -129,16 +117,13 @@ Err_Renamed:
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'Get TimeNOW (time of day) from PC. OLD way of doing it.	
     Public Sub Write_TimeNow_XLS()
         ' Marks the session start with __START__ and the current time.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
 
         Dim FileName As String
         FileName = "\DATA\Duration\"
@@ -154,14 +139,11 @@ Err_Renamed:
         fs.Close()
         Exit Sub
 
-Err_Renamed:
-        Dim nErr As Integer
-
-        nErr = Err.Number
+ErrorHandler:
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb1_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb1.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         ' While ExitFunction is True, the change is ignored entirely: no colour, timing or record.
         If ExitFunction = True Then Exit Sub
         If chk_tb1.Checked = True Then
@@ -200,13 +182,11 @@ Err_Renamed:
             chk_tb1.Text = chk_tb1.Text & txt_LBL1_ColorConf.Text & "_" & txt_tb1.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb2_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb2.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         If ExitFunction = True Then Exit Sub
         If chk_tb2.Checked = True Then
             chk_tb2.Text = 1
@@ -231,13 +211,11 @@ Err_Renamed:
             chk_tb2.Text = chk_tb2.Text & txt_LBL2_ColorConf.Text & "_" & txt_tb2.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb3_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb3.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         If ExitFunction = True Then Exit Sub
         If chk_tb3.Checked = True Then
             chk_tb3.Text = 1
@@ -262,13 +240,11 @@ Err_Renamed:
             chk_tb3.Text = chk_tb3.Text & txt_LBL3_ColorConf.Text & "_" & txt_tb3.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb4_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb4.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         If ExitFunction = True Then Exit Sub
         If chk_tb4.Checked = True Then
             chk_tb4.Text = 1
@@ -293,13 +269,11 @@ Err_Renamed:
             chk_tb4.Text = chk_tb4.Text & txt_LBL4_ColorConf.Text & "_" & txt_tb4.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb5_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb5.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         If ExitFunction = True Then Exit Sub
         If chk_tb5.Checked = True Then
             chk_tb5.Text = 1
@@ -324,13 +298,11 @@ Err_Renamed:
             chk_tb5.Text = chk_tb5.Text & txt_LBL5_ColorConf.Text & "_" & txt_tb5.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb6_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb6.CheckStateChanged
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         If ExitFunction = True Then Exit Sub
         If chk_tb6.Checked = True Then
             chk_tb6.Text = 1
@@ -355,9 +327,7 @@ Err_Renamed:
             chk_tb6.Text = chk_tb6.Text & txt_LBL6_ColorConf.Text & "_" & txt_tb6.Text
         End If
         Exit Sub
-Err_Renamed:
-        Dim nErr_Renamed As Integer
-        nErr_Renamed = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+ErrorHandler:
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 End Class

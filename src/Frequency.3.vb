@@ -20,8 +20,6 @@ Partial Public Class Frequency
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -34,8 +32,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -68,8 +64,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -90,8 +84,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -103,8 +95,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -218,8 +208,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -256,8 +244,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -281,8 +267,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -327,8 +311,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -351,8 +333,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -375,8 +355,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -405,8 +383,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -428,8 +404,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -450,8 +424,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -472,8 +444,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -508,8 +478,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -528,8 +496,6 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -542,8 +508,6 @@ Err_Handler:
 
         Exit Sub
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -555,8 +519,6 @@ Err_Handler:
 
         Exit Sub
 Err_Handler:
-        Dim lngErrNum As Integer
-        lngErrNum = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 

@@ -19,11 +19,9 @@ Partial Public Class Frequency
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb4.TextChanged
@@ -36,11 +34,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb5.TextChanged
@@ -53,11 +49,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb6.TextChanged
@@ -69,11 +63,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb7.TextChanged
@@ -86,11 +78,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb8.TextChanged
@@ -103,11 +93,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_tb9.TextChanged
@@ -119,11 +107,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 #End Region
 
@@ -346,11 +332,9 @@ Err_Handler:
 ' skipping the remaining steps.
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
 #End Region
@@ -399,11 +383,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     ''' <summary>
     ''' Restores setup state: block 1, interval 1, a countdown of 10, the lock cleared, targets
@@ -494,11 +476,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 #End Region
 
@@ -524,11 +504,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_tb2.GotFocus
@@ -548,11 +526,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_tb3.GotFocus
@@ -571,11 +547,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_tb4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_tb4.GotFocus
@@ -594,11 +568,9 @@ Err_Handler:
 
 Err_Handler:
 
-        Dim ErrNumber As Integer
 
-        ErrNumber = Err.Number
 
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
 #End Region

@@ -22,8 +22,6 @@ Partial Public Class Frequency
 ' The handler shows the error number and description, then leaves the sub. Steps that already ran
 ' stay applied and the rest are skipped. Every handler in this form works the same way.
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -38,8 +36,6 @@ ErrHandler:    ' User-defined error handler
         Labels_Gray()
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
 
     End Sub
@@ -56,8 +52,6 @@ ErrHandler:    ' User-defined error handler
         Exit Sub
 
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
 
     End Sub
@@ -74,8 +68,6 @@ ErrHandler:    ' User-defined error handler
         Exit Sub
 
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -96,8 +88,6 @@ ErrHandler:    ' User-defined error handler
         Exit Sub
 
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
 
     End Sub
@@ -109,7 +99,6 @@ ErrHandler:    ' User-defined error handler
     ''' </summary>
     Public Sub Activate()
         On Error GoTo ErrHandler
-        Dim errnum As Integer
         Dim name As String = "BKL1:"
 
         handle = SetPowerRequirement(name, PowerState.D0 _
@@ -118,7 +107,6 @@ ErrHandler:    ' User-defined error handler
                                         , 0)
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub 'Activate
 
@@ -137,8 +125,6 @@ ErrHandler:    ' User-defined error handler
         End If
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub 'Release
 
@@ -153,8 +139,6 @@ ErrHandler:    ' User-defined error handler
         FrmBehavior.Show()
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -352,8 +336,6 @@ ErrHandler:    ' User-defined error handler
         End If
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -364,8 +346,6 @@ ErrHandler:    ' User-defined error handler
         InputPanel1.Enabled = False
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -377,8 +357,6 @@ ErrHandler:    ' User-defined error handler
         Me.txt_cnt1.Text = CDbl(Me.txt_cnt1.Text) + 1
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -387,8 +365,6 @@ ErrHandler:    ' User-defined error handler
         Me.txt_cnt2.Text = CDbl(Me.txt_cnt2.Text) + 1
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
 
     End Sub
@@ -398,8 +374,6 @@ ErrHandler:    ' User-defined error handler
         Me.txt_cnt3.Text = CDbl(Me.txt_cnt3.Text) + 1
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
 
     End Sub
@@ -409,8 +383,6 @@ ErrHandler:    ' User-defined error handler
         Me.txt_cnt4.Text = CDbl(Me.txt_cnt4.Text) + 1
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 
@@ -421,8 +393,6 @@ ErrHandler:    ' User-defined error handler
 
         Exit Sub
 ErrHandler:    ' User-defined error handler
-        Dim errnum As Integer
-        errnum = Err.Number ' preserve error number
         MsgBox(Err.Number & ", " & Err.Description) ' display error num and description
     End Sub
 

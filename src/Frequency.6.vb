@@ -21,7 +21,7 @@ Partial Public Class Frequency
         Exit Sub
 errortrap:
         ' Shows the error number and description, then returns. The count is left unchanged.
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     
     ''' <summary>
@@ -32,7 +32,7 @@ errortrap:
         Me.txt_cnt7.Text = CStr(CDbl(Me.txt_cnt7.Text) + 1)
         Exit Sub
 errortrap:
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     
     Private Sub cmd8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd8.Click
@@ -40,7 +40,7 @@ errortrap:
         Me.txt_cnt8.Text = CStr(CDbl(Me.txt_cnt8.Text) + 1)
         Exit Sub
 errortrap:
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     
     Private Sub cmd9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd9.Click
@@ -48,7 +48,7 @@ errortrap:
         Me.txt_cnt9.Text = CStr(CDbl(Me.txt_cnt9.Text) + 1)
         Exit Sub
 errortrap:
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     
 End Class

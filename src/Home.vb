@@ -34,8 +34,7 @@ Public Class Home
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
 
@@ -112,8 +111,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
     'INT
@@ -146,8 +144,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'FREQ
     Sub Write_FREQ_Data_XLS()
@@ -172,8 +169,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'MOM
     Sub Write_MOM_Data_XLS()
@@ -198,8 +194,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     'DUR
     Sub Write_DUR_Data_XLS()
@@ -226,8 +221,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error GoTo errorhandler
@@ -238,8 +232,7 @@ errorhandler:
 
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub txt_subject_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_subject.GotFocus
@@ -248,8 +241,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_DataCollector_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_DataCollector.GotFocus
         On Error GoTo errorhandler
@@ -257,8 +249,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub txt_obs_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error GoTo errorhandler
@@ -266,8 +257,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub rb_Interval_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error GoTo errorhandler
@@ -275,8 +265,7 @@ errorhandler:
         InputPanel1.Enabled = False
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub rb_Frequency_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error GoTo errorhandler
@@ -284,8 +273,7 @@ errorhandler:
         InputPanel1.Enabled = False
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
     Private Sub rb_Momentary_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -294,8 +282,7 @@ errorhandler:
         InputPanel1.Enabled = False
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub TextBox3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.GotFocus
         On Error GoTo errorhandler
@@ -303,8 +290,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.GotFocus
         On Error GoTo errorhandler
@@ -312,8 +298,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub TextBox2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
         On Error GoTo errorhandler
@@ -321,8 +306,7 @@ errorhandler:
         InputPanel1.Enabled = True
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     ''' <summary>
     ''' Toggles the on-screen keyboard; the text boxes turn it on when they get focus, and this lets
@@ -337,8 +321,7 @@ errorhandler:
         End If
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
 
@@ -351,8 +334,7 @@ errorhandler:
         Application.Exit()
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
 

@@ -46,7 +46,6 @@ Public Class Interval
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -56,7 +55,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -71,7 +69,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -149,7 +146,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -167,7 +163,6 @@ Error_:
         chk_tb9.Enabled = False
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -179,7 +174,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -341,7 +335,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -363,7 +356,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -386,7 +378,6 @@ Error_:
         sw.Close()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -408,7 +399,6 @@ Error_:
         sw.Close()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -459,7 +449,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -481,7 +470,6 @@ Error_:
         chk_tb9.Checked = False
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     ''' <summary>
@@ -500,7 +488,6 @@ Error_:
         lbl_PreTime.Text = 0
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 #End Region
@@ -530,7 +517,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Public Sub CheckBox_Lock()
@@ -547,7 +533,6 @@ Error_:
         txt_tb9.Enabled = False
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -572,7 +557,6 @@ Error_:
         ComboBox1.Enabled = True
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -590,7 +574,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     ''' <summary>
@@ -601,7 +584,6 @@ Error_:
         lbl_tb1.Text = txt_tb1.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -610,7 +592,6 @@ Error_:
         lbl_tb2.Text = txt_tb2.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -619,7 +600,6 @@ Error_:
         lbl_tb3.Text = txt_tb3.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -628,7 +608,6 @@ Error_:
         lbl_tb4.Text = txt_tb4.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -637,7 +616,6 @@ Error_:
         lbl_tb5.Text = txt_tb5.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -646,7 +624,6 @@ Error_:
         lbl_tb6.Text = txt_tb6.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -655,7 +632,6 @@ Error_:
         lbl_tb7.Text = txt_tb7.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -664,7 +640,6 @@ Error_:
         lbl_tb8.Text = txt_tb8.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -673,7 +648,6 @@ Error_:
         lbl_tb9.Text = txt_tb9.Text
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -857,7 +831,6 @@ Error_:
         CheckBox_Set()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -892,7 +865,6 @@ Error_:
         Next i
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -968,7 +940,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -988,7 +959,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1003,7 +973,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1018,7 +987,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1033,7 +1001,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1048,7 +1015,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1063,7 +1029,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1078,7 +1043,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1093,7 +1057,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1108,7 +1071,6 @@ Error_:
         Labels_Gray()
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1144,7 +1106,6 @@ Error_:
         handle = SetPowerRequirement("BKL1:", PowerState.D0, 1, IntPtr.Zero, 0)
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1159,7 +1120,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 #End Region
@@ -1171,7 +1131,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1305,7 +1264,6 @@ Error_:
 
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1315,7 +1273,6 @@ Error_:
         InputPanel1.Enabled = False
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -1332,7 +1289,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1343,7 +1299,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub chk_tb3_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_tb3.CheckStateChanged
@@ -1353,7 +1308,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1364,7 +1318,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1375,7 +1328,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1386,7 +1338,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1397,7 +1348,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1408,7 +1358,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -1419,7 +1368,6 @@ Error_:
         End If
         Exit Sub
 Error_:
-        Dim ErrorNumber = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 

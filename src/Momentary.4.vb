@@ -15,7 +15,6 @@ Partial Public Class Momentary
         Call Activate() 'Activate form
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -31,7 +30,6 @@ ErrorHandler:
         Call Pseudo_Timer2_Tick()
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -95,7 +93,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -114,7 +111,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -134,7 +130,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
@@ -303,7 +298,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
 
     End Sub
@@ -357,7 +351,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -376,7 +369,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -396,7 +388,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -420,7 +411,6 @@ ErrorHandler:
         lbl_PreTime.Text = 0
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -444,7 +434,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -476,7 +465,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -492,7 +480,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -506,7 +493,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -517,7 +503,6 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        Dim errorNumber As Integer = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 

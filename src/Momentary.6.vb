@@ -96,7 +96,6 @@ Partial Public Class Momentary
 
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -122,7 +121,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -139,7 +137,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -156,7 +153,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -173,7 +169,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -190,7 +185,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -207,7 +201,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -224,7 +217,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -241,7 +233,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -258,7 +249,6 @@ ErrCatch:
         Labels_Gray()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -271,7 +261,6 @@ ErrCatch:
         handle = SetPowerRequirement("BKL1:", PowerState.D0, 1, IntPtr.Zero, 0)
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -288,7 +277,6 @@ ErrCatch:
         End If
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub
@@ -300,7 +288,6 @@ ErrCatch:
         StartPage.Show()
         Exit Sub
 ErrCatch:
-        Dim ErrInd = Err.Number
         MsgBox(Err.Number & ", " & Err.Description)
         Exit Sub
     End Sub

@@ -77,10 +77,6 @@ Partial Public Class Momentary
 
         Exit Sub
 GetErr:
-        ' Err.Number is read again for the message box, so the value stored here does not change
-        ' what is shown.
-        Dim errx As Integer : errx = Err.Number
-
         ' Shows the error number and description joined by a comma. The handler then ends without
         ' retrying the assignment.
         MsgBox(Err.Number & ", " & Err.Description)
@@ -96,8 +92,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -113,8 +107,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -128,8 +120,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -139,8 +129,6 @@ GetErr:
         If chk_tb3.Checked = True Then chk_tb3.Text = 1
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -151,8 +139,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -163,8 +149,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -175,8 +159,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -187,8 +169,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -199,8 +179,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
@@ -211,8 +189,6 @@ GetErr:
 
         Exit Sub
 GetErr:
-        Dim errx As Integer : errx = Err.Number
-
         MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 

@@ -32,8 +32,7 @@ Public Class StopWatch
         Show_Time()
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub cmdReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReset.Click
@@ -43,8 +42,7 @@ errorhandler:
         Show_Time()
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -52,8 +50,7 @@ errorhandler:
         Show_Time()
         Exit Sub
 errorhandler:
-        Dim gOopsMessage As Integer = Err.Number
-        MsgBox(CStr(Err.Number) & ", " & Err.Description)
+        MsgBox(Err.Number & ", " & Err.Description)
     End Sub
 
     ''' <summary>
