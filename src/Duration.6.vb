@@ -36,29 +36,29 @@ Err_txt_tb9_TextChanged:
         ' change so each pass counts from zero.
         txt_ERR.Text = 0
         ' A bound of 9 gives ten slots. Only 0 to 8 are filled, one per target box.
-        Dim j(9) As Object
-        j(0) = txt_tb1.Text
-        j(1) = txt_tb2.Text
-        j(2) = txt_tb3.Text
-        j(3) = txt_tb4.Text
-        j(4) = txt_tb5.Text
-        j(5) = txt_tb6.Text
-        j(6) = txt_tb7.Text
-        j(7) = txt_tb8.Text
-        j(8) = txt_tb9.Text
-        Dim c(9) As Object
-        c(0) = lbl_tb1
-        c(1) = lbl_tb2
-        c(2) = lbl_tb3
-        c(3) = lbl_tb4
-        c(4) = lbl_tb5
-        c(5) = lbl_tb6
-        c(6) = lbl_tb7
-        c(7) = lbl_tb8
-        c(8) = lbl_tb9
+        Dim texts(9) As Object
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        Dim Labels(9) As Object
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
 
         For i = 0 To 8
-            If j(i) = "" Then
+            If texts(i) = "" Then
                 ' The count is kept as text. VB converts "3" + 1 to the number 4 and stores it
                 ' back as "4".
                 txt_ERR.Text = txt_ERR.Text + 1
@@ -73,18 +73,6 @@ Err_txt_tb9_TextChanged:
             CheckBox1.Checked = False
             Exit Sub
         End If
-
-        Dim k(9) As Object
-        k(0) = txt_LBL1_ColorConf.Text
-        k(1) = txt_LBL2_ColorConf.Text
-        k(2) = txt_LBL3_ColorConf.Text
-        k(3) = txt_LBL4_ColorConf.Text
-        k(4) = txt_LBL5_ColorConf.Text
-        k(5) = txt_LBL6_ColorConf.Text
-        k(6) = txt_LBL7_ColorConf.Text
-        k(7) = txt_LBL8_ColorConf.Text
-        k(8) = txt_LBL9_ColorConf.Text
-
 
         ' Graying and "x" marking happen only after lblCountUp is nonzero. A fresh reset sets it
         ' to 0, so this block is skipped on the first lock.
@@ -204,8 +192,8 @@ Err_txt_tb9_TextChanged:
         End If
 
         For i = 0 To 8
-            If j(i) = "" Then
-                c(i).BackColor = Color.LightGray
+            If texts(i) = "" Then
+                Labels(i).BackColor = Color.LightGray
             End If
         Next
 
@@ -219,31 +207,29 @@ Err_CheckBox1_CheckStateChanged:
     Public Sub Labels_Gray()
         On Error GoTo Err_Labels_Gray
         Dim i As Integer
-        Dim c(9) As Object
-        Dim j(9) As Object
-        Dim k(9) As Object
-        j(0) = txt_tb1.Text
-        j(1) = txt_tb2.Text
-        j(2) = txt_tb3.Text
-        j(3) = txt_tb4.Text
-        j(4) = txt_tb5.Text
-        j(5) = txt_tb6.Text
-        j(6) = txt_tb7.Text
-        j(7) = txt_tb8.Text
-        j(8) = txt_tb9.Text
-        c(0) = lbl_tb1.BackColor
-        c(1) = lbl_tb2.BackColor
-        c(2) = lbl_tb3.BackColor
-        c(3) = lbl_tb4.BackColor
-        c(4) = lbl_tb5.BackColor
-        c(5) = lbl_tb6.BackColor
-        c(6) = lbl_tb7.BackColor
-        c(7) = lbl_tb8.BackColor
-        c(8) = lbl_tb9.BackColor
+        Dim BackColors(9) As Object
+        Dim texts(9) As Object
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        BackColors(0) = lbl_tb1.BackColor
+        BackColors(1) = lbl_tb2.BackColor
+        BackColors(2) = lbl_tb3.BackColor
+        BackColors(3) = lbl_tb4.BackColor
+        BackColors(4) = lbl_tb5.BackColor
+        BackColors(5) = lbl_tb6.BackColor
+        BackColors(6) = lbl_tb7.BackColor
+        BackColors(7) = lbl_tb8.BackColor
+        BackColors(8) = lbl_tb9.BackColor
 
         For i = 0 To 8
-            c(i) = Color.LightGray
-            k(i) = ""
+            BackColors(i) = Color.LightGray
         Next
         Exit Sub
 Err_Labels_Gray:

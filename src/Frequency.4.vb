@@ -124,8 +124,8 @@ Err_Handler:
         On Error GoTo Err_Handler
 
 
-        Dim Arr() As [Object]
-        Dim ArrBC() As [Object]
+        Dim texts() As [Object]
+        Dim Labels() As [Object]
         Dim i As Integer
 
         ' txt_ERR counts blank targets as text: 0 becomes "0" and CDbl reads it back. Six blank
@@ -133,31 +133,31 @@ Err_Handler:
         txt_ERR.Text = 0
 
         ' An upper bound of 9 gives ten slots; only 0 to 8 are filled, one per target box.
-        ReDim Arr(9)
-        Arr(0) = txt_tb1.Text
-        Arr(1) = txt_tb2.Text
-        Arr(2) = txt_tb3.Text
-        Arr(3) = txt_tb4.Text
-        Arr(4) = txt_tb5.Text
-        Arr(5) = txt_tb6.Text
-        Arr(6) = txt_tb7.Text
-        Arr(7) = txt_tb8.Text
-        Arr(8) = txt_tb9.Text
-        ReDim ArrBC(9)
-        ArrBC(0) = lbl_tb1
-        ArrBC(1) = lbl_tb2
-        ArrBC(2) = lbl_tb3
-        ArrBC(3) = lbl_tb4
-        ArrBC(4) = lbl_tb5
-        ArrBC(5) = lbl_tb6
-        ArrBC(6) = lbl_tb7
-        ArrBC(7) = lbl_tb8
-        ArrBC(8) = lbl_tb9
+        ReDim texts(9)
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        ReDim Labels(9)
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
 
         For i = 0 To 8
 
             ' Only an empty box counts as blank; a box holding spaces counts as named.
-            If Arr(i) = "" Then
+            If texts(i) = "" Then
                 txt_ERR.Text = CStr(CDbl(txt_ERR.Text) + 1)
             End If
 
@@ -316,8 +316,8 @@ Err_Handler:
         ComboBox1.SelectedIndex = 0
 
         For i = 0 To 8
-            If Arr(i) = "" Then
-                ArrBC(i).BackColor = System.Drawing.Color.LightGray
+            If texts(i) = "" Then
+                Labels(i).BackColor = System.Drawing.Color.LightGray
             Else
 
             End If
@@ -344,36 +344,36 @@ Err_Handler:
         On Error GoTo Err_Handler
 
 
-        Dim Arr() As [Object]
-        Dim ArrBC() As [Object]
+        Dim texts() As [Object]
+        Dim Labels() As [Object]
         Dim i As Integer
 
-        ReDim Arr(9)
-        ReDim ArrBC(9)
+        ReDim texts(9)
+        ReDim Labels(9)
 
-        Arr(0) = txt_tb1.Text
-        Arr(1) = txt_tb2.Text
-        Arr(2) = txt_tb3.Text
-        Arr(3) = txt_tb4.Text
-        Arr(4) = txt_tb5.Text
-        Arr(5) = txt_tb6.Text
-        Arr(6) = txt_tb7.Text
-        Arr(7) = txt_tb8.Text
-        Arr(8) = txt_tb9.Text
-        ArrBC(0) = lbl_tb1
-        ArrBC(1) = lbl_tb2
-        ArrBC(2) = lbl_tb3
-        ArrBC(3) = lbl_tb4
-        ArrBC(4) = lbl_tb5
-        ArrBC(5) = lbl_tb6
-        ArrBC(6) = lbl_tb7
-        ArrBC(7) = lbl_tb8
-        ArrBC(8) = lbl_tb9
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
 
         For i = 0 To 8
 
-            If Arr(i) = "" Then
-                ArrBC(i).BackColor = System.Drawing.Color.LightGray
+            If texts(i) = "" Then
+                Labels(i).BackColor = System.Drawing.Color.LightGray
             End If
 
         Next
@@ -394,7 +394,7 @@ Err_Handler:
     Private Sub cmd_DefaultAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_DefaultAll.Click
         On Error GoTo Err_Handler
 
-        Dim Arr() As [Object]
+        Dim texts() As [Object]
         Dim i As Integer
 
 
@@ -426,22 +426,22 @@ Err_Handler:
         txt_tb8.Enabled = True
         txt_tb9.Enabled = True
 
-        ReDim Arr(9)
+        ReDim texts(9)
 
         ' A fresh ReDim leaves every slot Nothing, which empties each box. Each assignment fires
         ' TextChanged, which copies the empty text into lbl_tb3 through lbl_tb9.
-        txt_tb1.Text = CType(Arr(0), String)
-        txt_tb2.Text = CType(Arr(1), String)
-        txt_tb3.Text = CType(Arr(2), String)
-        txt_tb4.Text = CType(Arr(3), String)
-        txt_tb5.Text = CType(Arr(4), String)
-        txt_tb6.Text = CType(Arr(5), String)
-        txt_tb7.Text = CType(Arr(6), String)
-        txt_tb8.Text = CType(Arr(7), String)
-        txt_tb9.Text = CType(Arr(8), String)
+        txt_tb1.Text = texts(0)
+        txt_tb2.Text = texts(1)
+        txt_tb3.Text = texts(2)
+        txt_tb4.Text = texts(3)
+        txt_tb5.Text = texts(4)
+        txt_tb6.Text = texts(5)
+        txt_tb7.Text = texts(6)
+        txt_tb8.Text = texts(7)
+        txt_tb9.Text = texts(8)
         For i = 0 To 8
 
-            Arr(i) = ""
+            texts(i) = ""
 
         Next
 

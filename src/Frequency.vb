@@ -69,7 +69,7 @@ Partial Public Class Frequency
     Friend WithEvents txt_tb4 As System.Windows.Forms.TextBox
 #End Region
 
-#Region "PinchSysAttempts"
+#Region "TimerMethod"
 #Region "Public Variables, Win32 API Declarations and Enumarations"
     'declaration of two variables of type long to store
     'the start time and the time at which the message box 
@@ -86,7 +86,7 @@ Partial Public Class Frequency
 
 #End Region
 
-#Region "BusySysCode"
+#Region "PowerMgmt"
 #Region "Public Variables, Win32 API Declarations and Enumarations"
     ''' <summary>
     ''' The returned handle keeps the requirement in force until it is given to

@@ -70,31 +70,31 @@ myerr:
         On Error GoTo myerr
         ' A bound of 9 gives ten slots, 0 to 9. Row N sits at index N - 1 and slot 9 is never
         ' filled.
-        Dim sRef(9), sCon(9) As Object
+        Dim texts(9), Labels(9) As Object
         Dim i As Integer
-        sRef(0) = txt_tb1.Text
-        sRef(1) = txt_tb2.Text
-        sRef(2) = txt_tb3.Text
-        sRef(3) = txt_tb4.Text
-        sRef(4) = txt_tb5.Text
-        sRef(5) = txt_tb6.Text
-        sRef(6) = txt_tb7.Text
-        sRef(7) = txt_tb8.Text
-        sRef(8) = txt_tb9.Text
-        sCon(0) = lbl_tb1
-        sCon(1) = lbl_tb2
-        sCon(2) = lbl_tb3
-        sCon(3) = lbl_tb4
-        sCon(4) = lbl_tb5
-        sCon(5) = lbl_tb6
-        sCon(6) = lbl_tb7
-        sCon(7) = lbl_tb8
-        sCon(8) = lbl_tb9
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
         ' txt_ERR counts the blank rows of this run alone, kept as text.
         txt_ERR.Text = 0
         For i = 0 To 8
 
-            If sRef(i) = "" Then
+            If texts(i) = "" Then
 
                 ' CDbl throws on empty or non-numeric text, which jumps to myerr and skips every
                 ' step below.
@@ -301,8 +301,8 @@ myerr:
         ComboBox1.SelectedIndex = 0
         For i = 0 To 8
 
-            If sRef(i) = "" Then
-                sCon(i).BackColor = Color.LightGray
+            If texts(i) = "" Then
+                Labels(i).BackColor = Color.LightGray
             End If
 
         Next
@@ -317,31 +317,31 @@ myerr:
     ''' </summary>
     Public Sub Labels_Gray()
         On Error GoTo myerr
-        Dim sRef(9), sCon(9) As Object
+        Dim texts(9), Labels(9) As Object
         Dim i As Integer
-        sRef(0) = txt_tb1.Text
-        sRef(1) = txt_tb2.Text
-        sRef(2) = txt_tb3.Text
-        sRef(3) = txt_tb4.Text
-        sRef(4) = txt_tb5.Text
-        sRef(5) = txt_tb6.Text
-        sRef(6) = txt_tb7.Text
-        sRef(7) = txt_tb8.Text
-        sRef(8) = txt_tb9.Text
-        sCon(0) = lbl_tb1
-        sCon(1) = lbl_tb2
-        sCon(2) = lbl_tb3
-        sCon(3) = lbl_tb4
-        sCon(4) = lbl_tb5
-        sCon(5) = lbl_tb6
-        sCon(6) = lbl_tb7
-        sCon(7) = lbl_tb8
-        sCon(8) = lbl_tb9
+        texts(0) = txt_tb1.Text
+        texts(1) = txt_tb2.Text
+        texts(2) = txt_tb3.Text
+        texts(3) = txt_tb4.Text
+        texts(4) = txt_tb5.Text
+        texts(5) = txt_tb6.Text
+        texts(6) = txt_tb7.Text
+        texts(7) = txt_tb8.Text
+        texts(8) = txt_tb9.Text
+        Labels(0) = lbl_tb1
+        Labels(1) = lbl_tb2
+        Labels(2) = lbl_tb3
+        Labels(3) = lbl_tb4
+        Labels(4) = lbl_tb5
+        Labels(5) = lbl_tb6
+        Labels(6) = lbl_tb7
+        Labels(7) = lbl_tb8
+        Labels(8) = lbl_tb9
         For i = 0 To 8
 
-            If sRef(i) = "" Then
+            If texts(i) = "" Then
 
-                sCon(i).BackColor = Color.LightGray
+                Labels(i).BackColor = Color.LightGray
             End If
         Next
         Exit Sub
