@@ -1,4 +1,3 @@
-Imports MobileBehObsPgm.Modules
 Imports System.Windows.Forms
 Imports Microsoft.WindowsCE.Forms
 Imports Microsoft.VisualBasic.DateAndTime

@@ -1,3 +1,0 @@
-Partial Public Class Duration : Inherits System.Windows.Forms.Form
-
-End Class
